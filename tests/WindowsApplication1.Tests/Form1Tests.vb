@@ -2,8 +2,9 @@
 Public Class Form1Tests
 
     ' Presses the named button of a new Form1. Each input box gets the next answer; each message box
-    ' is recorded and closed. Returns the messages, ListBox1's items and the answers never asked for.
-    Private Shared Function Press(buttonName As String, ParamArray answers As String()) As (Messages As List(Of String), Items As List(Of String), Unasked As Integer)
+    ' is recorded and closed. Asserts that every answer was asked for, then returns the messages and
+    ' ListBox1's items.
+    Private Shared Function Press(buttonName As String, ParamArray answers As String()) As (Messages As List(Of String), Items As List(Of String))
         Dim messages As New List(Of String)
         Dim pending As New Queue(Of String)(answers)
         Using form As New Form1, timer As New Timer With {.Interval = 10}
@@ -25,7 +26,8 @@ Public Class Form1Tests
             CType(form.Controls(buttonName), Button).PerformClick()
             timer.Stop()
             Dim items = CType(form.Controls("ListBox1"), ListBox).Items.Cast(Of Object)().Select(Function(i) i.ToString()).ToList()
-            Return (messages, items, pending.Count)
+            Assert.Equal(0, pending.Count)
+            Return (messages, items)
         End Using
     End Function
 
@@ -33,7 +35,6 @@ Public Class Form1Tests
     Public Sub Button1_TakesBothValues()
         Dim r = Press("Button1", "3", "4")
         Assert.Empty(r.Messages)
-        Assert.Equal(0, r.Unasked)
     End Sub
 
     <Fact>
@@ -46,7 +47,6 @@ Public Class Form1Tests
     Public Sub Button3_ShowsFactorial()
         Dim r = Press("Button3", "5")
         Assert.Equal({"120"}, r.Messages)
-        Assert.Equal(0, r.Unasked)
     End Sub
 
     <Fact>
@@ -88,7 +88,6 @@ Public Class Form1Tests
     Public Sub Button10_SumsCosineSeries()
         Dim r = Press("Button10", "1", "1")
         Assert.Equal({"0.5"}, r.Messages)
-        Assert.Equal(0, r.Unasked)
     End Sub
 
     <Fact>
@@ -100,7 +99,6 @@ Public Class Form1Tests
     Public Sub Button12_ShowsMinAndMax()
         Dim r = Press("Button12", "4", "3", "-1.5", "8", "2")
         Assert.Equal({"min=-1.5", "max=8"}, r.Messages)
-        Assert.Equal(0, r.Unasked)
     End Sub
 
     <Fact>
@@ -114,21 +112,18 @@ Public Class Form1Tests
     Public Sub Button14_ListsSorted()
         Dim r = Press("Button14", "3", "3", "1", "-7")
         Assert.Equal({"-7", "1", "3"}, r.Items)
-        Assert.Equal(0, r.Unasked)
     End Sub
 
     <Fact>
     Public Sub Button15_ListsMatrixSum()
         Dim r = Press("Button15", "2", "1", "10", "2", "20", "3", "30", "4", "40")
         Assert.Equal({"11", "22", "33", "44"}, r.Items)
-        Assert.Equal(0, r.Unasked)
     End Sub
 
     <Fact>
     Public Sub Button16_ListsMatrixProduct()
         Dim r = Press("Button16", "2", "1", "5", "2", "6", "3", "7", "4", "8")
         Assert.Equal({"19", "22", "43", "50"}, r.Items)
-        Assert.Equal(0, r.Unasked)
     End Sub
 
     <Theory>
@@ -138,9 +133,8 @@ Public Class Form1Tests
     <InlineData("Button24")>
     <InlineData("Button25")>
     <InlineData("Button26")>
-    Public Sub MatrixButtons_TakeNAndShowNothing(buttonName As String)
+    Public Sub MatrixButtons_ShowNothing(buttonName As String)
         Dim r = Press(buttonName, "5")
-        Assert.Equal(0, r.Unasked)
         Assert.Empty(r.Messages)
         Assert.Empty(r.Items)
     End Sub
@@ -149,14 +143,12 @@ Public Class Form1Tests
     Public Sub Button18_ListsTranspose()
         Dim r = Press("Button18", "2", "3", "1", "2", "3", "4", "5", "6")
         Assert.Equal({"1", "2", "3", "4", "5", "6"}, r.Items)
-        Assert.Equal(0, r.Unasked)
     End Sub
 
     <Fact>
     Public Sub Button19_ListsWordsUntilEnd()
         Dim r = Press("Button19", "x", "2", "end")
         Assert.Equal({"x", "2"}, r.Items)
-        Assert.Equal(0, r.Unasked)
     End Sub
 
     <Fact>
@@ -167,7 +159,6 @@ Public Class Form1Tests
         Next
         Dim r = Press("Button21", answers.ToArray())
         Assert.Equal(Enumerable.Range(1, 15).Select(Function(s) "s" & s & " =" & (s + 2)), r.Items)
-        Assert.Equal(0, r.Unasked)
     End Sub
 
     <Fact>
