@@ -669,8 +669,8 @@ End Sub
                     a(i, j) = 1
 
                 End If
-                ' For n = 5 this marks (1,3), (2,2) and (3,1).
-                If (i + j = n - 1) Then
+                ' Marks the anti-diagonal, e.g. n = 5 marks (1,5) to (5,1).
+                If (i + j = n + 1) Then
                     a(i, j) = 1
 
                 End If
