@@ -36,14 +36,14 @@ Public Class Form1
     ' سوال سوم فصل هشتم گام به گام فرمول ساده
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        Dim toolFirst As Integer
-        Dim toolSecond As Integer
-        toolFirst = InputBox("")
+        Dim n As Integer
+        Dim i As Integer
+        n = InputBox("")
 
         Dim multi = 1
         ' For an input of 0 the loop does not run and 1 is shown.
-        For toolSecond = 1 To toolFirst Step 1
-            multi *= toolSecond
+        For i = 1 To n Step 1
+            multi *= i
         Next
         MsgBox(multi)
 
