@@ -58,10 +58,10 @@ Public Class Form1
         a = InputBox("")
         b = InputBox("")
 
-        Dim tool2 As Integer
+        Dim product As Integer
         ' The product is saved before the loop, because the loop overwrites a and b. LCM = a*b /
         ' GCD, e.g. 12 and 18 give 216 / 6 = 36.
-        tool2 = a * b
+        product = a * b
 
         If a < b Then
             Dim c As Integer
@@ -84,12 +84,12 @@ Public Class Form1
             b = r
         End While
 
-        Dim tool1 As Integer
-        tool1 = a
-        MsgBox(tool1)
+        Dim gcd As Integer
+        gcd = a
+        MsgBox(gcd)
 
         Dim lcm As Integer
-        lcm = tool2 / tool1
+        lcm = product / gcd
         MsgBox(lcm)
 
     End Sub
