@@ -158,11 +158,9 @@ Public Class Form1
         For a = 1 To x Step 1
             ' Lists each divisor, then their count and sum. 6 gives 1, 2, 3, 6, count 4, sum 12.
             If x Mod a = 0 Then
-                Dim ss As Integer
-                ss = a
-                MsgBox(ss)
+                MsgBox(a)
 
-                sum += ss
+                sum += a
                 n += 1
             End If
 
