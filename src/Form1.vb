@@ -318,8 +318,8 @@ Public Class Form1
             End If
         Next
         MsgBox("min=" & min)
-    MsgBox("max=" & max)
-End Sub
+        MsgBox("max=" & max)
+    End Sub
 
     ' سوال چهاردم فصل هشتم فرمول ساده
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
